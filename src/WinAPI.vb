@@ -1,7 +1,7 @@
 Public Class WinAPI
 
 	'ウィンドウクラス検索
-	Private Declare Function FindWindow Lib "user32.dll" Alias "FindWindowA" (ByVal lpClassName As String, ByVal lpWindowName As String) As Integer
+	Private Declare Function FindWindow Lib "user32.dll" Alias "FindWindowA" (ByVal lpClassName As String, <MarshalAs(UnmanagedType.LPStr)> ByVal lpWindowName As String) As Integer
 	'データ送信メッセージを示す定数
 	Private Const WM_COPYDATA As Integer = 74
 	'構造体定義

@@ -2,6 +2,40 @@
 
 Public Class MainFormTests
 
+    ' Answers each message box that opens while Act runs, so that none stays open; returns how many
+    ' there were.
+    Private Shared Function AnswerBoxes(Form As MainForm, Answer As Windows.Forms.DialogResult, Act As Action) As Integer
+        Dim Count As Integer = 0
+        Using Answerer As New Windows.Forms.Timer With {.Interval = 100}
+            AddHandler Answerer.Tick, Sub()
+                                          For Each Box In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).ToList()
+                                              If Box IsNot Form Then Box.DialogResult = Answer : Count += 1
+                                          Next
+                                      End Sub
+            Answerer.Start()
+            Act()
+        End Using
+        Return Count
+    End Function
+
+    ' A desktop folder of its own for the user32 stand-in and getHardCopy.bat.
+    Private Shared Function NewDesktop() As String
+        Dim Desktop As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        IO.Directory.CreateDirectory(Desktop)
+        Environment.SetEnvironmentVariable("USER32_DESKTOP", Desktop)
+        Return Desktop
+    End Function
+
+    ' A form filled in as a user would before pressing OK, with the output list on Index.
+    Private Shared Function FilledForm(Index As Integer) As MainForm
+        Dim Form As New MainForm()
+        Form.Show()
+        Form.TextBoxName.Text = "Taro"
+        Form.RadioButtonSexMas.Checked = True
+        Form.ComboBoxOutFile.SelectedIndex = Index
+        Return Form
+    End Function
+
     <Fact>
     Public Sub StartsWithPrinterDropDownAndClock()
         Using Form As New MainForm()
@@ -42,6 +76,43 @@ Public Class MainFormTests
                 Assert.Equal(C.Item2, Form.LabelCountName.ForeColor)
             Next
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub CheckInputDataNeedsNameAndSex()
+        Using Form = FilledForm(0)
+            Assert.Equal(0, AnswerBoxes(Form, Windows.Forms.DialogResult.OK, Sub() Assert.True(Form.CheckInputData())))
+            Form.TextBoxName.Text = "  "
+            Assert.Equal(1, AnswerBoxes(Form, Windows.Forms.DialogResult.OK, Sub() Assert.False(Form.CheckInputData())))
+            Form.TextBoxName.Text = "Taro"
+            Form.RadioButtonSexMas.Checked = False
+            Assert.Equal(1, AnswerBoxes(Form, Windows.Forms.DialogResult.OK, Sub() Assert.False(Form.CheckInputData())))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OkSendsImageFileCommandToIcopyWindow()
+        Dim Window As String = IO.Path.Combine(NewDesktop(), "ICOPY")
+        IO.File.WriteAllText(Window, "")
+        Using Form = FilledForm(1)
+            Assert.Equal(1, AnswerBoxes(Form, Windows.Forms.DialogResult.No, Sub() Form.ButtonOutOk.PerformClick()))
+            Assert.Equal("", IO.File.ReadAllText(Window))
+            Assert.Equal(1, AnswerBoxes(Form, Windows.Forms.DialogResult.Yes, Sub() Form.ButtonOutOk.PerformClick()))
+        End Using
+        Assert.Equal("copy -t1 -o1 " & vbNullChar, IO.File.ReadAllText(Window))
+    End Sub
+
+    <Fact>
+    Public Sub OkRunsGetHardCopyBatWithoutIcopyWindow()
+        Dim Log As String = IO.Path.Combine(NewDesktop(), "getHardCopy.log")
+        Using Form = FilledForm(0)
+            Assert.Equal(1, AnswerBoxes(Form, Windows.Forms.DialogResult.Yes, Sub() Form.ButtonOutOk.PerformClick()))
+        End Using
+        Dim Watch = Diagnostics.Stopwatch.StartNew()
+        While (Not IO.File.Exists(Log) OrElse IO.File.ReadAllText(Log) = "") AndAlso Watch.ElapsedMilliseconds < 5000
+            Threading.Thread.Sleep(50)
+        End While
+        Assert.Equal("copy -t1 -o0" & vbLf, IO.File.ReadAllText(Log))
     End Sub
 
 End Class
