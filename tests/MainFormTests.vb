@@ -115,4 +115,19 @@ Public Class MainFormTests
         Assert.Equal("copy -t1 -o0" & vbLf, IO.File.ReadAllText(Log))
     End Sub
 
+    <Fact>
+    Public Sub HelpOpensReadmeInNotepad()
+        Dim Folder As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+        Try
+            Assert.True(IO.File.Exists("readme.txt"))
+            Using Form As New MainForm()
+                Form.Show()
+                Form.ButtonHelp.PerformClick()
+            End Using
+        Finally
+            Environment.CurrentDirectory = Folder
+        End Try
+    End Sub
+
 End Class
