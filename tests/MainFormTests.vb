@@ -40,7 +40,7 @@ Public Class MainFormTests
     Public Sub StartsWithPrinterDropDownAndClock()
         Using Form As New MainForm()
             Assert.Equal("INSTANTCOPY 連携サンプル", Form.Text)
-            Assert.Equal(System.Windows.Forms.ComboBoxStyle.DropDownList, Form.ComboBoxOutFile.DropDownStyle)
+            Assert.Equal(Windows.Forms.ComboBoxStyle.DropDownList, Form.ComboBoxOutFile.DropDownStyle)
             Assert.Equal(0, Form.ComboBoxOutFile.SelectedIndex)
             Assert.Equal("プリンタ", Form.ComboBoxOutFile.Text)
             Assert.Matches("^\d{4}/\d{2}/\d{2} \d{2}:\d{2}:\d{2}$", Form.LabelNowTime.Text)
@@ -50,8 +50,9 @@ Public Class MainFormTests
     <Fact>
     Public Sub TimerRefreshesClockEverySecond()
         Using Form As New MainForm()
-            Dim Before As DateTime = DateTime.Now
-            Assert.Equal(Before.ToString("yyyy/MM/dd HH:mm:ss"), Form.GetTime())
+            Dim Before As DateTime = DateTime.Now.AddSeconds(-1)
+            Dim Time = DateTime.ParseExact(Form.GetTime(), "yyyy/MM/dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
+            Assert.InRange(Time, Before, DateTime.Now)
             Assert.True(Form.TimerGetNowTime.Enabled)
             Assert.Equal(1000, Form.TimerGetNowTime.Interval)
             Form.Show()
