@@ -2,20 +2,23 @@
 
 Public Class MainFormTests
 
-    ' Answers each message box that opens while Act runs, so that none stays open; returns how many
-    ' there were.
-    Private Shared Function AnswerBoxes(Form As MainForm, Answer As Windows.Forms.DialogResult, Act As Action) As Integer
-        Dim Count As Integer = 0
+    ' Answers each message box that opens while Act runs, so that none stays open; returns their texts,
+    ' which Mono's message box keeps in its field msgbox_text.
+    Private Shared Function AnswerBoxes(Form As MainForm, Answer As Windows.Forms.DialogResult, Act As Action) As List(Of String)
+        Dim Texts As New List(Of String)
         Using Answerer As New Windows.Forms.Timer With {.Interval = 100}
             AddHandler Answerer.Tick, Sub()
                                           For Each Box In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).ToList()
-                                              If Box IsNot Form Then Box.DialogResult = Answer : Count += 1
+                                              If Box IsNot Form Then
+                                                  Texts.Add(Box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Box))
+                                                  Box.DialogResult = Answer
+                                              End If
                                           Next
                                       End Sub
             Answerer.Start()
             Act()
         End Using
-        Return Count
+        Return Texts
     End Function
 
     ' A desktop folder of its own for the user32 stand-in and getHardCopy.bat.
@@ -59,7 +62,7 @@ Public Class MainFormTests
             Form.LabelNowTime.Text = ""
             Dim Watch = Diagnostics.Stopwatch.StartNew()
             While Form.LabelNowTime.Text = "" AndAlso Watch.ElapsedMilliseconds < 3000
-                System.Windows.Forms.Application.DoEvents()
+                Windows.Forms.Application.DoEvents()
                 Threading.Thread.Sleep(20)
             End While
             Assert.Matches("^\d{4}/\d{2}/\d{2} \d{2}:\d{2}:\d{2}$", Form.LabelNowTime.Text)
@@ -82,12 +85,13 @@ Public Class MainFormTests
     <Fact>
     Public Sub CheckInputDataNeedsNameAndSex()
         Using Form = FilledForm(0)
-            Assert.Equal(0, AnswerBoxes(Form, Windows.Forms.DialogResult.OK, Sub() Assert.True(Form.CheckInputData())))
+            Dim Missing = {"名前と性別の項目を入力してください。"}
+            Assert.Empty(AnswerBoxes(Form, Windows.Forms.DialogResult.OK, Sub() Assert.True(Form.CheckInputData())))
             Form.TextBoxName.Text = "  "
-            Assert.Equal(1, AnswerBoxes(Form, Windows.Forms.DialogResult.OK, Sub() Assert.False(Form.CheckInputData())))
+            Assert.Equal(Missing, AnswerBoxes(Form, Windows.Forms.DialogResult.OK, Sub() Assert.False(Form.CheckInputData())))
             Form.TextBoxName.Text = "Taro"
             Form.RadioButtonSexMas.Checked = False
-            Assert.Equal(1, AnswerBoxes(Form, Windows.Forms.DialogResult.OK, Sub() Assert.False(Form.CheckInputData())))
+            Assert.Equal(Missing, AnswerBoxes(Form, Windows.Forms.DialogResult.OK, Sub() Assert.False(Form.CheckInputData())))
         End Using
     End Sub
 
@@ -96,9 +100,10 @@ Public Class MainFormTests
         Dim Window As String = IO.Path.Combine(NewDesktop(), "ICOPY")
         IO.File.WriteAllText(Window, "")
         Using Form = FilledForm(1)
-            Assert.Equal(1, AnswerBoxes(Form, Windows.Forms.DialogResult.No, Sub() Form.ButtonOutOk.PerformClick()))
+            Assert.Equal({"イメージファイルに出力してもよろしいでしょうか？"},
+                         AnswerBoxes(Form, Windows.Forms.DialogResult.No, Sub() Form.ButtonOutOk.PerformClick()))
             Assert.Equal("", IO.File.ReadAllText(Window))
-            Assert.Equal(1, AnswerBoxes(Form, Windows.Forms.DialogResult.Yes, Sub() Form.ButtonOutOk.PerformClick()))
+            Assert.Single(AnswerBoxes(Form, Windows.Forms.DialogResult.Yes, Sub() Form.ButtonOutOk.PerformClick()))
         End Using
         Assert.Equal("copy -t1 -o1 " & vbNullChar, IO.File.ReadAllText(Window))
     End Sub
@@ -107,13 +112,30 @@ Public Class MainFormTests
     Public Sub OkRunsGetHardCopyBatWithoutIcopyWindow()
         Dim Log As String = IO.Path.Combine(NewDesktop(), "getHardCopy.log")
         Using Form = FilledForm(0)
-            Assert.Equal(1, AnswerBoxes(Form, Windows.Forms.DialogResult.Yes, Sub() Form.ButtonOutOk.PerformClick()))
+            Assert.Single(AnswerBoxes(Form, Windows.Forms.DialogResult.Yes, Sub() Form.ButtonOutOk.PerformClick()))
         End Using
         Dim Watch = Diagnostics.Stopwatch.StartNew()
         While (Not IO.File.Exists(Log) OrElse IO.File.ReadAllText(Log) = "") AndAlso Watch.ElapsedMilliseconds < 5000
             Threading.Thread.Sleep(50)
         End While
         Assert.Equal("copy -t1 -o0" & vbLf, IO.File.ReadAllText(Log))
+    End Sub
+
+    <Fact>
+    Public Sub OkWarnsWhenGetHardCopyBatIsMissing()
+        Dim Path As String = Environment.GetEnvironmentVariable("PATH")
+        Dim Log As String = IO.Path.Combine(NewDesktop(), "getHardCopy.log")
+        Environment.SetEnvironmentVariable("PATH", "/usr/bin:/bin")
+        Try
+            Using Form = FilledForm(0)
+                Dim Texts = AnswerBoxes(Form, Windows.Forms.DialogResult.Yes, Sub() Form.ButtonOutOk.PerformClick())
+                Assert.Equal(2, Texts.Count)
+                Assert.StartsWith("getHardCopy.batの呼び出しに失敗しました。", Texts(1))
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("PATH", Path)
+        End Try
+        Assert.False(IO.File.Exists(Log))
     End Sub
 
     <Fact>
