@@ -70,9 +70,8 @@ Public Class WinAPI
 		ovp = New OVERLAPPED	'構造体変数を初期化
 
 		If ReadFile(hWnd, BBuf, BBuf.Length, ByteRead, ovp) <> 0 Then
-			' The whole 1025-byte buffer is decoded, so bytes past ByteRead come back as NUL
-			' characters.
-			ReadFile = System.Text.Encoding.GetEncoding(932).GetString(BBuf)
+			' Only the ByteRead bytes that were read are decoded, with no NULs after them.
+			ReadFile = System.Text.Encoding.GetEncoding(932).GetString(BBuf, 0, ByteRead)
 		Else
 			ReadFile = "Error"
 		End If

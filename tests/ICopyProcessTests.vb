@@ -8,8 +8,7 @@ Public Class ICopyProcessTests
         Dim Bytes As Byte() = IO.File.ReadAllBytes(IO.Path.Combine(ProgramFolder, "readme.txt"))
         Dim Text As String = System.Text.Encoding.GetEncoding(932).GetString(Bytes)
         Assert.Contains("※名前", Text)
-        Assert.Equal(Text & New String(vbNullChar, 1025 - Bytes.Length),
-                     New ICopyProcess().RoadManual(IO.Path.Combine(ProgramFolder, "readme.txt")))
+        Assert.Equal(Text, New ICopyProcess().RoadManual(IO.Path.Combine(ProgramFolder, "readme.txt")))
     End Sub
 
     <Fact>
