@@ -28,7 +28,7 @@ Public Class WinAPI
 	Private Const FILE_ATTRIBUTE_NORMAL As Integer = &H80	'属性およびフラグ
 	Private Const OPEN_EXISTING As Integer = &H3	'作成、ファイルが存在しない場合は作成に失敗する
 	Private Declare Function CreateFile Lib "kernel32" Alias "CreateFileA" (ByVal lpFileName As String, ByVal dwDesiredAccess As Integer, ByVal dwShareMode As Integer, ByVal lpSecurityAttributes As Integer, ByVal dwCreationDistribution As Integer, ByVal dwFlagsAndAttributes As Integer, ByVal hTemplateFile As Integer) As IntPtr
-	Private Declare Function ReadFile Lib "kernel32" Alias "ReadFile" (ByVal hPort As IntPtr, ByVal lpBuffer() As Byte, ByVal NumberOfBytesToRead As Integer, ByRef lpNumberOfBytesRead As Integer, ByRef lpOverlapped As OVERLAPPED) As Integer
+	Private Declare Function ReadFile Lib "kernel32" Alias "ReadFile" (ByVal hFile As IntPtr, ByVal lpBuffer() As Byte, ByVal NumberOfBytesToRead As Integer, ByRef lpNumberOfBytesRead As Integer, ByRef lpOverlapped As OVERLAPPED) As Integer
 
 
 	'呼び出し元の引数がないケースのオーバーロード
@@ -60,7 +60,7 @@ Public Class WinAPI
 	End Function
 
 	'ファイルを読み込む
-	Public Function ReadFile(ByVal hWnd As IntPtr) As String
+	Public Function ReadFile(ByVal hFile As IntPtr) As String
 
 		Dim BBuf(1024) As Byte	'1025バイト読み込み
 		Dim ByteRead As Integer
@@ -69,7 +69,7 @@ Public Class WinAPI
 		' the previous read.
 		ovp = New OVERLAPPED	'構造体変数を初期化
 
-		If ReadFile(hWnd, BBuf, BBuf.Length, ByteRead, ovp) <> 0 Then
+		If ReadFile(hFile, BBuf, BBuf.Length, ByteRead, ovp) <> 0 Then
 			' Only the ByteRead bytes that were read are decoded, with no NULs after them.
 			ReadFile = System.Text.Encoding.GetEncoding(932).GetString(BBuf, 0, ByteRead)
 		Else
