@@ -51,11 +51,9 @@ Public Class ICopyProcess
 
     Public Function RoadManual(SFileName As String) As String
         Dim FileHandle As IntPtr
-        Dim Content As String
         FileHandle = CWinapi.CreateFile(SFileName)
 
-        Content = CWinapi.ReadFile(FileHandle)
-        Return Content
+        Return CWinapi.ReadFile(FileHandle)
     End Function
 
 

@@ -20,8 +20,7 @@ Public Class MainForm
 
     '出力ボタンが押されたら、GetHardCopyByIcopyを呼ぶ
     Private Sub ButtonOutOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOutOk.Click
-        Dim S As Boolean = CheckInputData()
-        If S Then
+        If CheckInputData() Then
             If MsgBox(ComboBoxOutFile.Text & "に出力してもよろしいでしょうか？", MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.Yes Then
                 CICopy.GetHardCopyByIcopy(ComboBoxOutFile.SelectedIndex)
             End If
